@@ -38,6 +38,22 @@ Friend Module UI
         Return seen
     End Function
 
+    ''' <summary>Handles the forms' messages until done is true, for five seconds at most.</summary>
+    Function Pump(ByVal done As Func(Of Boolean)) As Boolean
+        Dim until = DateTime.Now.AddSeconds(5)
+        While Not done()
+            If DateTime.Now > until Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Return True
+    End Function
+
+    ''' <summary>Raises one of a control's protected events, as its On method does.</summary>
+    Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
+        control.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+
     ''' <summary>Clicks something that shows a MsgBox, closes the box and returns its text.</summary>
     Function MsgBoxOf(ByVal click As Action) As String
         Return WhileModal(click, Sub(box) box.Close())
