@@ -305,7 +305,7 @@ Public Class Audio
                     Case AudSearchString
                         LoadArr = AnswerrArr(Index).Split(" ")
                         AudioIn = LoadArr(1)
-                        If AudioIn.Equals("1") Then
+                        If AudioIn.Contains("1") Then
                             ' Raises the input radio handler, which sends #AUD-IN back, because
                             ' IsDataExistFlag is False here.
                             rbtnIn1.Checked = True
@@ -354,7 +354,7 @@ Public Class Audio
     ' Set master volume according to user's choice
     Private Sub trbVolume_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbVolume.Scroll
         Dim VolumeCMD As String
-        lblVolume.Text = trbVolume.Value - 1
+        lblVolume.Text = trbVolume.Value
         ' Stays True until the MouseUp handler clears it, so device VOLUME lines are ignored for
         ' the whole drag.
         IsVolumeChangedNow = True

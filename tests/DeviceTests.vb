@@ -69,6 +69,7 @@ Public Class DeviceTests
             Try
                 form.trbVolume.Value = -10
                 Raise(form.trbVolume, "OnScroll", EventArgs.Empty)
+                Assert.Equal("-10", form.lblVolume.Text)
                 form.trbVolume.Value = -9
                 Raise(form.trbVolume, "OnScroll", EventArgs.Empty)
                 Raise(form.trbVolume, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
@@ -113,6 +114,26 @@ Public Class DeviceTests
                 form.chbxLoudness.Checked = False
                 form.chbxMute.Checked = False
                 Assert.Equal({"#LOUDNESS 1", "#MUTE 1", "#LOUDNESS 0", "#MUTE 0"}, line.Received("#MUTE 0"))
+            Finally
+                form.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InputButtonsSendTheInput()
+        Using line As New Line()
+            Dim form = OpenAudio()
+            Try
+                form.ComboBox1.Text = "COM3"
+                form.btnConnect.PerformClick()
+                ' The device is on input 1: the form shows it, and what it sends back keeps it there.
+                Assert.True(form.rbtnIn1.Checked)
+                Assert.Equal("#AUD-IN 1", line.Received("#AUD-IN ").Last())
+                form.rbtnIn2.Checked = True
+                Assert.Equal("#AUD-IN 2", line.Received("#AUD-IN 2").Last())
+                form.rbtnIn1.Checked = True
+                Assert.Equal("#AUD-IN 1", line.Received("#AUD-IN 1").Last())
             Finally
                 form.Close()
             End Try
