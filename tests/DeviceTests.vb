@@ -3,15 +3,9 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub ConnectShowsWhatTheDeviceHolds()
-        Using line As New Line()
-            For Each setting In {"VOLUME -12", "LOUDNESS 1", "BALANCE 20", "BASS 5", "MIDRANGE -3", "TREBLE 7", "MUTE 1", "AUD-IN 2"}
-                line.Panel(setting)
-            Next
-            Dim form = OpenAudio()
-            Try
-                form.ComboBox1.Text = "COM3"
-                form.btnConnect.PerformClick()
-                Dim queries = line.Received("#AUD-IN?").Where(Function(c) Not c.Contains(" "))
+        Line.Connected(
+            Sub(line, form, connecting)
+                Dim queries = connecting.Where(Function(c) Not c.Contains(" "))
                 Assert.Equal({"#", "#VOLUME?", "#LOUDNESS?", "#BALANCE?", "#BASS?", "#MIDRANGE?", "#TREBLE?", "#MUTE?", "#AUD-IN?"}, queries)
                 Assert.Equal({-12, 15, 5, -3, 7}, {form.trbVolume.Value, form.trbBalance.Value, form.trbBass.Value, form.trbMiddel.Value, form.trbTrebel.Value})
                 Assert.Equal({"-12", "15", "5", "-3", "7"}, {form.lblVolume.Text, form.lblBalance.Text, form.lblBass.Text, form.lblMiddel.Text, form.lblTrebel.Text})
@@ -21,10 +15,7 @@ Public Class DeviceTests
                 Assert.Equal("Disconnect", form.btnConnect.Text)
                 Assert.Equal(Color.YellowGreen, form.btnConnect.BackColor)
                 Assert.True(form.GroupBox1.Enabled)
-            Finally
-                form.Close()
-            End Try
-        End Using
+            End Sub, "VOLUME -12", "LOUDNESS 1", "BALANCE 20", "BASS 5", "MIDRANGE -3", "TREBLE 7", "MUTE 1", "AUD-IN 2")
     End Sub
 
     <Fact>
@@ -47,26 +38,21 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub DisconnectClosesThePort()
-        Using line As New Line()
-            Dim form = line.Connect()
-            Try
+        Line.Connected(
+            Sub(line, form, connecting)
                 form.btnConnect.PerformClick()
                 Assert.False(form.SerialPort1.IsOpen)
                 Assert.Equal("Please select a COM port:", form.lblInfo.Text)
                 Assert.Equal("Connect", form.btnConnect.Text)
                 Assert.Equal(Color.Silver, form.btnConnect.BackColor)
                 Assert.False(form.GroupBox1.Enabled)
-            Finally
-                form.Close()
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub VolumeSendsEvenValuesWhileDraggingAndTheLastOnRelease()
-        Using line As New Line()
-            Dim form = line.Connect()
-            Try
+        Line.Connected(
+            Sub(line, form, connecting)
                 form.trbVolume.Value = -10
                 Raise(form.trbVolume, "OnScroll", EventArgs.Empty)
                 Assert.Equal("-10", form.lblVolume.Text)
@@ -79,17 +65,13 @@ Public Class DeviceTests
                 Raise(form.trbVolume, "OnKeyPress", New KeyPressEventArgs("7"c))
                 Assert.Equal({"#VOLUME -7"}, line.Received("#VOLUME -7"))
                 Assert.Equal("-7", form.lblVolume.Text)
-            Finally
-                form.Close()
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub BalanceAndToneSlidersSendTheirValues()
-        Using line As New Line()
-            Dim form = line.Connect()
-            Try
+        Line.Connected(
+            Sub(line, form, connecting)
                 For Each slider In {(form.trbBalance, form.lblBalance, "#BALANCE 4"), (form.trbBass, form.lblBass, "#BASS -5"),
                                     (form.trbMiddel, form.lblMiddel, "#MIDRANGE 6"), (form.trbTrebel, form.lblTrebel, "#TREBLE -7")}
                     Dim value = CInt(slider.Item3.Split(" "c)(1))
@@ -98,53 +80,39 @@ Public Class DeviceTests
                     Assert.Equal({slider.Item3}, line.Received(slider.Item3))
                     Assert.Equal(value.ToString, slider.Item2.Text)
                 Next
-            Finally
-                form.Close()
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub LoudnessAndMuteSendOneOrZero()
-        Using line As New Line()
-            Dim form = line.Connect()
-            Try
+        Line.Connected(
+            Sub(line, form, connecting)
                 form.chbxLoudness.Checked = True
                 form.chbxMute.Checked = True
                 form.chbxLoudness.Checked = False
                 form.chbxMute.Checked = False
                 Assert.Equal({"#LOUDNESS 1", "#MUTE 1", "#LOUDNESS 0", "#MUTE 0"}, line.Received("#MUTE 0"))
-            Finally
-                form.Close()
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub InputButtonsSendTheInput()
-        Using line As New Line()
-            Dim form = OpenAudio()
-            Try
-                form.ComboBox1.Text = "COM3"
-                form.btnConnect.PerformClick()
+        Line.Connected(
+            Sub(line, form, connecting)
                 ' The device is on input 1: the form shows it, and what it sends back keeps it there.
                 Assert.True(form.rbtnIn1.Checked)
-                Assert.Equal("#AUD-IN 1", line.Received("#AUD-IN ").Last())
+                Assert.Equal("#AUD-IN 1", connecting.Last())
                 form.rbtnIn2.Checked = True
                 Assert.Equal("#AUD-IN 2", line.Received("#AUD-IN 2").Last())
                 form.rbtnIn1.Checked = True
                 Assert.Equal("#AUD-IN 1", line.Received("#AUD-IN 1").Last())
-            Finally
-                form.Close()
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub SetSendsTheBatchAndReadsTheDeviceBack()
-        Using line As New Line()
-            Dim form = line.Connect()
-            Try
+        Line.Connected(
+            Sub(line, form, connecting)
                 ' Set from code, these raise no Scroll: only Set sends them, and the labels change
                 ' only when the form reads them back from the device.
                 form.trbVolume.Value = -20
@@ -164,17 +132,13 @@ Public Class DeviceTests
                 ' With the cable pulled as well, Set cannot open the port again.
                 line.Socat.Kill()
                 Assert.Equal("Can't change the audio settings,please check your device connections.", MsgBoxOf(Sub() form.btnSet.PerformClick()))
-            Finally
-                form.Close()
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub FormFollowsTheDevicesOwnChanges()
-        Using line As New Line()
-            Dim form = line.Connect()
-            Try
+        Line.Connected(
+            Sub(line, form, connecting)
                 line.Panel("AUD-IN 2")
                 Assert.True(Pump(Function() form.rbtnIn2.Checked))
                 line.Panel("AUD 1>2")
@@ -194,9 +158,6 @@ Public Class DeviceTests
                 line.Panel("MUTE 0")
                 Assert.True(Pump(Function() Not form.chbxMute.Checked))
                 Assert.Equal(-30, form.trbVolume.Value)
-            Finally
-                form.Close()
-            End Try
-        End Using
+            End Sub)
     End Sub
 End Class

@@ -1,5 +1,3 @@
-Imports System.Collections.Concurrent
-
 ''' <summary>
 ''' The serial line for a test: a pseudo-terminal pair made with socat in a folder of its own,
 ''' which becomes the current folder, so that the form opens its end as "COM3". The stand-in
@@ -13,7 +11,7 @@ Friend Class Line
     ''' <summary>The stand-in, whose output is read into Commands.</summary>
     Friend ReadOnly Device As Process
     ''' <summary>Each command that reached the stand-in, in order.</summary>
-    ReadOnly Commands As New BlockingCollection(Of String)
+    ReadOnly Commands As New Collections.Concurrent.BlockingCollection(Of String)
 
     Sub New(Optional ByVal withDevice As Boolean = True)
         IO.Directory.CreateDirectory(Folder)
@@ -45,15 +43,26 @@ Friend Class Line
         Device.StandardInput.WriteLine(text)
     End Sub
 
-    ''' <summary>Opens the Audio form and connects it to COM3 as a user does.</summary>
-    Function Connect() As Audio
-        Dim form = OpenAudio()
-        form.ComboBox1.Text = "COM3"
-        form.btnConnect.PerformClick()
-        ' Setting the input radio buttons from the device sends the input back last.
-        Received("#AUD-IN ")
-        Return form
-    End Function
+    ''' <summary>
+    ''' Makes a line with the stand-in, types panel on its front panel, opens the Audio form and
+    ''' connects it to COM3 as a user does, then runs test with the commands that connecting sent,
+    ''' the last being the input that the form sends back. Closes the form and the line after.
+    ''' </summary>
+    Shared Sub Connected(ByVal test As Action(Of Line, Audio, List(Of String)), ByVal ParamArray panel() As String)
+        Using line As New Line()
+            For Each setting In panel
+                line.Panel(setting)
+            Next
+            Dim form = OpenAudio()
+            Try
+                form.ComboBox1.Text = "COM3"
+                form.btnConnect.PerformClick()
+                test(line, form, line.Received("#AUD-IN "))
+            Finally
+                form.Close()
+            End Try
+        End Using
+    End Sub
 
     ''' <summary>
     ''' The commands that reached the stand-in since the last call, up to and including the first
