@@ -143,9 +143,7 @@ Public Class Audio
 
         'add avaliable COM ports in computer
         For Each s As String In My.Computer.Ports.SerialPortNames
-            ' Only the last character of each port name is kept after "COM", so names are expected
-            ' to end in a single digit.
-            ComboBox1.Items.Add(("COM" + s.Substring(s.Length - 1, 1)))
+            ComboBox1.Items.Add(s)
         Next
 
 
@@ -315,12 +313,13 @@ Public Class Audio
                 End Select
 
             Catch ex As Exception
-                ' After one failure the timer is disposed and the port closed. The remaining
-                ' queries then fail on write and land here again.
+                ' After one failure the timer is disposed, the port closed and the failure passed
+                ' on to the caller.
                 If SerialPort1.IsOpen Then
                     Timer1.Dispose()
                     SerialPort1.Close()
                 End If
+                Throw
             End Try
 
         Next
@@ -355,11 +354,12 @@ Public Class Audio
     Private Sub trbVolume_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbVolume.Scroll
         Dim VolumeCMD As String
         lblVolume.Text = trbVolume.Value
-        ' Stays True until the MouseUp handler clears it, so device VOLUME lines are ignored for
-        ' the whole drag.
+        ' Stays True until the MouseUp or key handler clears it, so device VOLUME lines are ignored
+        ' for the whole drag.
         IsVolumeChangedNow = True
         VolumeCMD = "#VOLUME " + trbVolume.Value.ToString + Chr(13)
-        ' During a drag only even positions are sent. The final position is sent on MouseUp.
+        ' During a drag only even positions are sent. The final position is sent on MouseUp or
+        ' key up.
         If trbVolume.Value Mod 2 = 0 Then
             Try
                 SerialPort1.Write(VolumeCMD)
@@ -370,7 +370,7 @@ Public Class Audio
     End Sub
 
     'Set master volume 
-    Private Sub trbVolume_KeyPress(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbVolume.KeyPress
+    Private Sub trbVolume_KeyPress(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbVolume.KeyPress, trbVolume.KeyUp
         Dim VolumeCMD As String
         IsVolumeChangedNow = True
         VolumeCMD = "#VOLUME " + trbVolume.Value.ToString + Chr(13)
@@ -381,6 +381,7 @@ Public Class Audio
         Catch ex As Exception
             MsgBox("Device is not answering")
         End Try
+        IsVolumeChangedNow = False
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -526,6 +527,7 @@ Public Class Audio
                 End If
 
                 If Not System.Text.Encoding.ASCII.GetString(ReceiveData).Contains("OK") Then
+                    SerialPort1.Close()
                     MsgBox("Device is not ready,please restart the device.")
                     Me.Enabled = True
                     GroupBox1.Enabled = False

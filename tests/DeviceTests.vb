@@ -27,6 +27,13 @@ Public Class DeviceTests
             Using line As New Line(withDevice:=False)
                 form.ComboBox1.Text = "COM3"
                 Assert.Equal("Device is not ready,please restart the device.", MsgBoxOf(Sub() form.btnConnect.PerformClick()))
+                Assert.False(form.SerialPort1.IsOpen)
+            End Using
+            ' The device answers "OK", then stops answering while the form reads its settings.
+            Using line As New Line()
+                AddHandler line.Device.OutputDataReceived, Sub(sender, e) If e.Data = "#VOLUME?" Then line.Device.Kill()
+                Assert.Equal("Device is not answering.", MsgBoxOf(Sub() form.btnConnect.PerformClick()))
+                Assert.False(form.SerialPort1.IsOpen)
             End Using
             Assert.Equal("Please select a COM port:", form.lblInfo.Text)
             Assert.Equal("Connect", form.btnConnect.Text)
@@ -125,13 +132,14 @@ Public Class DeviceTests
                 Assert.Equal("#AUD-IN?", line.Received("#AUD-IN?").Last())
                 Assert.Equal({"-20", "3", "4", "-5", "6"}, {form.lblVolume.Text, form.lblBalance.Text, form.lblBass.Text, form.lblMiddel.Text, form.lblTrebel.Text})
 
-                ' The device stops answering: the read-back fails and the form closes the port.
+                ' The device stops answering: the read-back fails, the form closes the port and says so.
+                Dim failed = "Can't change the audio settings,please check your device connections."
                 line.Device.Kill()
-                MsgBoxOf(Sub() form.btnSet.PerformClick())
+                Assert.Equal(failed, MsgBoxOf(Sub() form.btnSet.PerformClick()))
                 Assert.False(form.SerialPort1.IsOpen)
                 ' With the cable pulled as well, Set cannot open the port again.
                 line.Socat.Kill()
-                Assert.Equal("Can't change the audio settings,please check your device connections.", MsgBoxOf(Sub() form.btnSet.PerformClick()))
+                Assert.Equal(failed, MsgBoxOf(Sub() form.btnSet.PerformClick()))
             End Sub)
     End Sub
 

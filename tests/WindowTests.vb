@@ -9,8 +9,7 @@ Public Class WindowTests
             Assert.Equal("Please select a COM port:", form.lblInfo.Text)
             Assert.Equal(Color.Silver, form.btnConnect.BackColor)
             Assert.False(form.GroupBox1.Enabled)
-            Dim ports = System.IO.Ports.SerialPort.GetPortNames().Select(Function(s) "COM" + s.Substring(s.Length - 1))
-            Assert.Equal(ports, form.ComboBox1.Items.Cast(Of String)())
+            Assert.Equal(System.IO.Ports.SerialPort.GetPortNames(), form.ComboBox1.Items.Cast(Of String)())
         Finally
             form.Close()
         End Try
