@@ -1,5 +1,5 @@
 ' Stand-in for the audio processor at the far end of the form's serial line: not the device, a
-' plain replacement written from what Audio.vb sends and reads, so that the form's jobs can run.
+' plain replacement written from what Audio.vb sends and reads, for the form to talk to.
 ' Run: mono Device.exe PORT, where PORT is the stand-in's end of the line.
 ' It prints each command that it receives; each line typed on its standard input is its front
 ' panel: "AUD-IN 2", "MUTE 1" or "VOLUME -12" changes that setting and is sent to the form.

@@ -1,4 +1,7 @@
-''' <summary>Jobs 2 to 9, through the form and the stand-in device on a pseudo-terminal pair.</summary>
+''' <summary>
+''' Connect, the sliders, boxes and buttons, Set and the device's own changes, through the form
+''' and the stand-in device on a pseudo-terminal pair.
+''' </summary>
 Public Class DeviceTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Jobs 1, 10 and 11: the window as it opens, File > Exit and Help > About.</summary>
+''' <summary>The window as it opens, File > Exit and Help > About.</summary>
 Public Class WindowTests
 
     <Fact>
