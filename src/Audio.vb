@@ -19,16 +19,12 @@ Public Class Audio
     ''' handler does not send that change back to the device.
     ''' </summary>
     Dim IsDataExistFlag As Boolean
-    Dim Data() As Byte
 
     'Update details in device according to user's selections
     Private Sub btnSet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSet.Click
         Dim SendArr() As String = GetAudioCommandListForSet()
         Dim AnswerrArr(SendArr.Length - 1) As String
-        Dim ReadByte As Integer
-        Dim Max As Integer = 0
         Dim Index As Integer = 0
-        Dim DebugMsg As String
 
         Try
             If Not SerialPort1.IsOpen Then
@@ -79,15 +75,6 @@ Public Class Audio
         Dim index As Integer
         Dim AudLvlCommand, BalanceCommand, BassCommand, MiddelCommand, TreblCommand, MuteCommand As String
         Dim MixCommand, LoudnessCommand As String
-        Dim Bool As Boolean, MThowSayYes As Boolean = False
-        Dim MuteAllreadyExsits, TrblAllreadyExsits, MiddelAllreadyExsits, BassAllreadyExsits, LoudnessAllreadyExsits, MixAllreadyExsits As Boolean
-        MixAllreadyExsits = False
-        MuteAllreadyExsits = False
-        TrblAllreadyExsits = False
-        MiddelAllreadyExsits = False
-        BassAllreadyExsits = False
-        LoudnessAllreadyExsits = False
-        Bool = False
 
         Dim AudioSettings As AudioDetails = GetNewAudioDetails()
 
@@ -160,8 +147,6 @@ Public Class Audio
         Dim MuteSearchString, LoudnessSearchString, MixSearchString As String
         Dim AudioIn As String
         Dim LoadArr() As String
-        Dim MasterVolume, Balance, Bass, Middle As Integer
-        Dim MasterRX As Byte
 
 
         MixSearchString = ("#Mix?") + Chr(13)
@@ -180,13 +165,9 @@ Public Class Audio
         ' text, so each query string must stay distinct.
         Dim SearchArr() As String = {AudLvlSearchString, LoudnessSearchString, BalanceSearchString, BassSearchString, MiddelSearchString, TreblSearchString, MuteSearchString, AudSearchString}
         Dim AnswerrArr(SearchArr.Length - 1) As String
-        Dim i As Integer = 0
-        Dim VolumeLvl, Loudness, SoloPan, Bassdata, Mid, Trebldata, CrossMix, Mute As Integer
-        Dim ReadByte As Integer
-        Dim DebugStr As String
-        Dim RxMute, MasterPan As Integer
+        Dim VolumeLvl, Loudness, SoloPan, Bassdata, Mid, Trebldata As Integer
+        Dim RxMute As Integer
         Dim ReceiveData() As Byte = {}
-        Dim IsDataExist As Integer = 0
 
 
         For Index As Integer = 0 To SearchArr.Length - 1
