@@ -583,11 +583,8 @@ Public Class Audio
             End If
         ElseIf Output.Contains("AUD") Then
 
-            Dim st As String
-            st = NewSettings(1).ToString
-
             ' For "AUD" lines only the part before the first ">" is checked for "1".
-            NewSettings = st.Split(">")
+            NewSettings = NewSettings(1).Split(">")
             If NewSettings(0).Contains("1") Then
                 rbtnIn1.Checked = True
             Else
