@@ -78,15 +78,15 @@ Public Class Audio
 
         Dim AudioSettings As AudioDetails = GetNewAudioDetails()
 
-        MixCommand = (("#Mix ") + AudioSettings.Mix.ToString) + Chr(13)
-        LoudnessCommand = (("#LOUDNESS ") + AudioSettings.LoudNess.ToString) + Chr(13)
-        AudLvlCommand = (("#VOLUME ") + AudioSettings.AudioLvl.ToString) + Chr(13)
-        BalanceCommand = ("#BALANCE ") + AudioSettings.Balance.ToString + Chr(13)
-        BassCommand = ("#BASS ") + AudioSettings.Bass.ToString + Chr(13)
-        MiddelCommand = ("#MIDRANGE ") + AudioSettings.Mid.ToString + Chr(13)
-        TreblCommand = ("#TREBLE ") + AudioSettings.Treble.ToString + Chr(13)
+        MixCommand = (("#Mix ") + AudioSettings.Mix.ToString) + vbCr
+        LoudnessCommand = (("#LOUDNESS ") + AudioSettings.LoudNess.ToString) + vbCr
+        AudLvlCommand = (("#VOLUME ") + AudioSettings.AudioLvl.ToString) + vbCr
+        BalanceCommand = ("#BALANCE ") + AudioSettings.Balance.ToString + vbCr
+        BassCommand = ("#BASS ") + AudioSettings.Bass.ToString + vbCr
+        MiddelCommand = ("#MIDRANGE ") + AudioSettings.Mid.ToString + vbCr
+        TreblCommand = ("#TREBLE ") + AudioSettings.Treble.ToString + vbCr
 
-        MuteCommand = ("#MUTE ") + AudioSettings.Mute.ToString + Chr(13)
+        MuteCommand = ("#MUTE ") + AudioSettings.Mute.ToString + vbCr
 
 
         ' ReDim(6) gives seven slots, 0 to 6, and each is filled below.
@@ -149,16 +149,16 @@ Public Class Audio
         Dim LoadArr() As String
 
 
-        MixSearchString = ("#Mix?") + Chr(13)
+        MixSearchString = ("#Mix?") + vbCr
         ' Queries end in CR LF, while set commands end in CR only.
-        LoudnessSearchString = ("#LOUDNESS?") + Chr(13) + Chr(10)
-        AudLvlSearchString = ("#VOLUME?") + Chr(13) + Chr(10)
-        BalanceSearchString = ("#BALANCE?") + Chr(13) + Chr(10)
-        BassSearchString = ("#BASS?") + Chr(13) + Chr(10)
-        MiddelSearchString = ("#MIDRANGE?") + Chr(13) + Chr(10)
-        TreblSearchString = ("#TREBLE?") + Chr(13) + Chr(10)
-        MuteSearchString = ("#MUTE?") + Chr(13) + Chr(10)
-        AudSearchString = ("#AUD-IN?") + Chr(13) + Chr(10)
+        LoudnessSearchString = ("#LOUDNESS?") + vbCrLf
+        AudLvlSearchString = ("#VOLUME?") + vbCrLf
+        BalanceSearchString = ("#BALANCE?") + vbCrLf
+        BassSearchString = ("#BASS?") + vbCrLf
+        MiddelSearchString = ("#MIDRANGE?") + vbCrLf
+        TreblSearchString = ("#TREBLE?") + vbCrLf
+        MuteSearchString = ("#MUTE?") + vbCrLf
+        AudSearchString = ("#AUD-IN?") + vbCrLf
 
 
         ' Volume is queried first and Mix is not queried. Select Case below matches on the query
@@ -320,7 +320,7 @@ Public Class Audio
         ' Setting a TrackBar's Value from code does not raise Scroll, so only user moves reach
         ' these handlers.
         System.Threading.Thread.Sleep(30)
-        VolumeCMD = "#VOLUME " + trbVolume.Value.ToString + Chr(13)
+        VolumeCMD = "#VOLUME " + trbVolume.Value.ToString + vbCr
         Try
             SerialPort1.Write(VolumeCMD)
             lblVolume.Text = trbVolume.Value.ToString
@@ -338,7 +338,7 @@ Public Class Audio
         ' Stays True until the MouseUp or key handler clears it, so device VOLUME lines are ignored
         ' for the whole drag.
         IsVolumeChangedNow = True
-        VolumeCMD = "#VOLUME " + trbVolume.Value.ToString + Chr(13)
+        VolumeCMD = "#VOLUME " + trbVolume.Value.ToString + vbCr
         ' During a drag only even positions are sent. The final position is sent on MouseUp or
         ' key up.
         If trbVolume.Value Mod 2 = 0 Then
@@ -354,7 +354,7 @@ Public Class Audio
     Private Sub trbVolume_KeyPress(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbVolume.KeyPress, trbVolume.KeyUp
         Dim VolumeCMD As String
         IsVolumeChangedNow = True
-        VolumeCMD = "#VOLUME " + trbVolume.Value.ToString + Chr(13)
+        VolumeCMD = "#VOLUME " + trbVolume.Value.ToString + vbCr
         Try
             SerialPort1.Write(VolumeCMD)
             lblVolume.Text = trbVolume.Value.ToString
@@ -374,7 +374,7 @@ Public Class Audio
         Dim BalanceCMD As String
 
         lblBalance.Text = trbBalance.Value.ToString
-        BalanceCMD = ("#BALANCE ") + trbBalance.Value.ToString + Chr(13)
+        BalanceCMD = ("#BALANCE ") + trbBalance.Value.ToString + vbCr
         Try
             SerialPort1.Write(BalanceCMD)
             System.Threading.Thread.Sleep(50)
@@ -388,7 +388,7 @@ Public Class Audio
         Dim BassCMD As String
 
         lblBass.Text = trbBass.Value.ToString
-        BassCMD = ("#BASS ") + trbBass.Value.ToString + Chr(13)
+        BassCMD = ("#BASS ") + trbBass.Value.ToString + vbCr
         Try
             SerialPort1.Write(BassCMD)
             System.Threading.Thread.Sleep(50)
@@ -403,7 +403,7 @@ Public Class Audio
         Dim MidCMD As String
 
         lblMiddel.Text = trbMiddel.Value.ToString
-        MidCMD = ("#MIDRANGE ") + trbMiddel.Value.ToString + Chr(13)
+        MidCMD = ("#MIDRANGE ") + trbMiddel.Value.ToString + vbCr
         Try
             SerialPort1.Write(MidCMD)
             System.Threading.Thread.Sleep(50)
@@ -417,7 +417,7 @@ Public Class Audio
         Dim TrebleCMD As String
 
         lblTrebel.Text = trbTrebel.Value.ToString
-        TrebleCMD = ("#TREBLE ") + trbTrebel.Value.ToString + Chr(13)
+        TrebleCMD = ("#TREBLE ") + trbTrebel.Value.ToString + vbCr
         Try
             SerialPort1.Write(TrebleCMD)
             System.Threading.Thread.Sleep(50)
@@ -437,7 +437,7 @@ Public Class Audio
         Else
             CurrentAudioSettings.LoudNess = 0
         End If
-        LoudnessCMD = ("#LOUDNESS ") + chbxLoudness.Checked.GetHashCode.ToString + Chr(13)
+        LoudnessCMD = ("#LOUDNESS ") + chbxLoudness.Checked.GetHashCode.ToString + vbCr
         Try
             SerialPort1.Write(LoudnessCMD)
             System.Threading.Thread.Sleep(50)
@@ -466,7 +466,7 @@ Public Class Audio
             CurrentAudioSettings.Mute = 0
         End If
 
-        MuteCMD = ("#MUTE ") + chbxMute.Checked.GetHashCode.ToString + Chr(13)
+        MuteCMD = ("#MUTE ") + chbxMute.Checked.GetHashCode.ToString + vbCr
 
         Try
             SerialPort1.Write(MuteCMD)
@@ -498,7 +498,7 @@ Public Class Audio
 
                 ' Handshake: the device must answer with text containing "OK" within 200 ms. With
                 ' no reply, ReceiveData stays empty and the check below fails.
-                SerialPort1.Write("#" + Chr(13) + Chr(10))
+                SerialPort1.Write("#" + vbCrLf)
 
                 System.Threading.Thread.Sleep(200)
                 If SerialPort1.BytesToRead > 0 Then
@@ -638,10 +638,10 @@ Public Class Audio
         If Not IsDataExistFlag Then
             Try
                 If rbtnIn1.Checked Then
-                    SerialPort1.Write(CMD + "1" + Chr(13))
+                    SerialPort1.Write(CMD + "1" + vbCr)
                     System.Threading.Thread.Sleep(50)
                 Else
-                    SerialPort1.Write(CMD + "2" + Chr(13))
+                    SerialPort1.Write(CMD + "2" + vbCr)
                     System.Threading.Thread.Sleep(50)
                 End If
             Catch ex As Exception

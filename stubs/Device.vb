@@ -18,7 +18,7 @@ Module Device
         panel.Start()
         Do
             ' Commands end in CR; the LF that follows a query is left at the next one's start.
-            Dim command = Port.ReadLine().TrimStart(Chr(10))
+            Dim command = Port.ReadLine().TrimStart(ControlChars.Lf)
             Console.WriteLine(command)
             If command = "#" Then
                 Send("OK")
