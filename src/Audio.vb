@@ -78,15 +78,15 @@ Public Class Audio
 
         Dim AudioSettings As AudioDetails = GetNewAudioDetails()
 
-        MixCommand = (("#Mix ") + AudioSettings.Mix.ToString) + vbCr
-        LoudnessCommand = (("#LOUDNESS ") + AudioSettings.LoudNess.ToString) + vbCr
-        AudLvlCommand = (("#VOLUME ") + AudioSettings.AudioLvl.ToString) + vbCr
-        BalanceCommand = ("#BALANCE ") + AudioSettings.Balance.ToString + vbCr
-        BassCommand = ("#BASS ") + AudioSettings.Bass.ToString + vbCr
-        MiddelCommand = ("#MIDRANGE ") + AudioSettings.Mid.ToString + vbCr
-        TreblCommand = ("#TREBLE ") + AudioSettings.Treble.ToString + vbCr
+        MixCommand = "#Mix " + AudioSettings.Mix.ToString + vbCr
+        LoudnessCommand = "#LOUDNESS " + AudioSettings.LoudNess.ToString + vbCr
+        AudLvlCommand = "#VOLUME " + AudioSettings.AudioLvl.ToString + vbCr
+        BalanceCommand = "#BALANCE " + AudioSettings.Balance.ToString + vbCr
+        BassCommand = "#BASS " + AudioSettings.Bass.ToString + vbCr
+        MiddelCommand = "#MIDRANGE " + AudioSettings.Mid.ToString + vbCr
+        TreblCommand = "#TREBLE " + AudioSettings.Treble.ToString + vbCr
 
-        MuteCommand = ("#MUTE ") + AudioSettings.Mute.ToString + vbCr
+        MuteCommand = "#MUTE " + AudioSettings.Mute.ToString + vbCr
 
 
         ' ReDim(6) gives seven slots, 0 to 6, and each is filled below.
@@ -149,16 +149,16 @@ Public Class Audio
         Dim LoadArr() As String
 
 
-        MixSearchString = ("#Mix?") + vbCr
+        MixSearchString = "#Mix?" + vbCr
         ' Queries end in CR LF, while set commands end in CR only.
-        LoudnessSearchString = ("#LOUDNESS?") + vbCrLf
-        AudLvlSearchString = ("#VOLUME?") + vbCrLf
-        BalanceSearchString = ("#BALANCE?") + vbCrLf
-        BassSearchString = ("#BASS?") + vbCrLf
-        MiddelSearchString = ("#MIDRANGE?") + vbCrLf
-        TreblSearchString = ("#TREBLE?") + vbCrLf
-        MuteSearchString = ("#MUTE?") + vbCrLf
-        AudSearchString = ("#AUD-IN?") + vbCrLf
+        LoudnessSearchString = "#LOUDNESS?" + vbCrLf
+        AudLvlSearchString = "#VOLUME?" + vbCrLf
+        BalanceSearchString = "#BALANCE?" + vbCrLf
+        BassSearchString = "#BASS?" + vbCrLf
+        MiddelSearchString = "#MIDRANGE?" + vbCrLf
+        TreblSearchString = "#TREBLE?" + vbCrLf
+        MuteSearchString = "#MUTE?" + vbCrLf
+        AudSearchString = "#AUD-IN?" + vbCrLf
 
 
         ' Volume is queried first and Mix is not queried. Select Case below matches on the query
@@ -374,7 +374,7 @@ Public Class Audio
         Dim BalanceCMD As String
 
         lblBalance.Text = trbBalance.Value.ToString
-        BalanceCMD = ("#BALANCE ") + trbBalance.Value.ToString + vbCr
+        BalanceCMD = "#BALANCE " + trbBalance.Value.ToString + vbCr
         Try
             SerialPort1.Write(BalanceCMD)
             System.Threading.Thread.Sleep(50)
@@ -388,7 +388,7 @@ Public Class Audio
         Dim BassCMD As String
 
         lblBass.Text = trbBass.Value.ToString
-        BassCMD = ("#BASS ") + trbBass.Value.ToString + vbCr
+        BassCMD = "#BASS " + trbBass.Value.ToString + vbCr
         Try
             SerialPort1.Write(BassCMD)
             System.Threading.Thread.Sleep(50)
@@ -403,7 +403,7 @@ Public Class Audio
         Dim MidCMD As String
 
         lblMiddel.Text = trbMiddel.Value.ToString
-        MidCMD = ("#MIDRANGE ") + trbMiddel.Value.ToString + vbCr
+        MidCMD = "#MIDRANGE " + trbMiddel.Value.ToString + vbCr
         Try
             SerialPort1.Write(MidCMD)
             System.Threading.Thread.Sleep(50)
@@ -417,7 +417,7 @@ Public Class Audio
         Dim TrebleCMD As String
 
         lblTrebel.Text = trbTrebel.Value.ToString
-        TrebleCMD = ("#TREBLE ") + trbTrebel.Value.ToString + vbCr
+        TrebleCMD = "#TREBLE " + trbTrebel.Value.ToString + vbCr
         Try
             SerialPort1.Write(TrebleCMD)
             System.Threading.Thread.Sleep(50)
@@ -437,7 +437,7 @@ Public Class Audio
         Else
             CurrentAudioSettings.LoudNess = 0
         End If
-        LoudnessCMD = ("#LOUDNESS ") + chbxLoudness.Checked.GetHashCode.ToString + vbCr
+        LoudnessCMD = "#LOUDNESS " + chbxLoudness.Checked.GetHashCode.ToString + vbCr
         Try
             SerialPort1.Write(LoudnessCMD)
             System.Threading.Thread.Sleep(50)
@@ -466,7 +466,7 @@ Public Class Audio
             CurrentAudioSettings.Mute = 0
         End If
 
-        MuteCMD = ("#MUTE ") + chbxMute.Checked.GetHashCode.ToString + vbCr
+        MuteCMD = "#MUTE " + chbxMute.Checked.GetHashCode.ToString + vbCr
 
         Try
             SerialPort1.Write(MuteCMD)
